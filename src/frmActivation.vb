@@ -178,7 +178,7 @@ Public Class frmActivation
         SendMessage = ""
         Try
 
-            Dim client As New TcpClient("activation.cydevex.com", 1100)
+            Dim client As New TcpClient(System.Configuration.ConfigurationManager.AppSettings("ActivationHost"), 1100)
             client.SendTimeout = 10000
 
             Dim stream As NetworkStream = client.GetStream()
