@@ -140,7 +140,7 @@ Public Class frmActivation
     End Sub
 
     Private Sub Label11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label11.Click
-        System.Diagnostics.Process.Start("http://www.cydevex.com")
+        OpenLink("http://www.cydevex.com")
     End Sub
 
     Private Sub btncancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncancel.Click
@@ -152,7 +152,7 @@ Public Class frmActivation
     End Sub
 
     Private Sub Label8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label8.Click
-        System.Diagnostics.Process.Start("mailto://info@cydevex.com")
+        OpenLink("mailto://info@cydevex.com")
     End Sub
     Public Sub CheckContinueTrial()
         WriteToRegistry(RegistryHive.CurrentUser, "SOFTWARE\" & STRPRODUCTGROUPNAME & "\" & mdlkeycode.STRAPPLICATIONNAME & "\", "TrialName", txttrialname.Text)
@@ -207,7 +207,7 @@ Public Class frmActivation
     End Function
 
     Private Sub btnbuynow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnbuynow.Click
-        System.Diagnostics.Process.Start("http://cydevex.com/purchase/")
+        OpenLink("http://cydevex.com/purchase/")
     End Sub
 
     Private Sub txtemailaddress_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtemailaddress.KeyUp

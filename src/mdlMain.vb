@@ -22,4 +22,13 @@ Module mdlMain
         Application.Run(MyMain)
     End Sub
 
+    'Opens a web or mail address in the desktop's own program: Mono's shell execute on Linux gives up before it tries xdg-open
+    Public Sub OpenLink(ByVal StrLink As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", StrLink)
+        Else
+            Process.Start(StrLink)
+        End If
+    End Sub
+
 End Module
