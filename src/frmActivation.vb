@@ -57,7 +57,7 @@ Public Class frmActivation
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmActivation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If BolTrialFinished = True Then
             lbltriallimitreached.Visible = True
             txttrialname.Enabled = False
