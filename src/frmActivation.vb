@@ -40,7 +40,7 @@ Public Class frmActivation
             End If
         Else 'Phone Home
             strkeycode = StrMachineName & "|" & System.Environment.UserName.ToLower & "|" & txtregisteredtoname.Text & "|" & mdlkeycode.StrAuthCode & "|" & Trim(txtserialnumber.Text) & vbCrLf
-            Dim str As String = CStr(SendMessage("SynergyPDF|Activation|" & strkeycode))
+            Dim str As String = SendMessage("SynergyPDF|Activation|" & strkeycode)
             txtactivationcode.Text = Replace(str, vbCrLf, "")
             StrSystemKeyCode = StrMachineName & System.Environment.UserName.ToLower & txtregisteredtoname.Text & mdlkeycode.StrAuthCode & Trim(txtserialnumber.Text)
             Dim StrNewSystemCode As String = GenerateKeyCode(StrSystemKeyCode)
@@ -107,7 +107,7 @@ Public Class frmActivation
         WriteToRegistry(RegistryHive.CurrentUser, "SOFTWARE\" & STRPRODUCTGROUPNAME & "\" & mdlkeycode.STRAPPLICATIONNAME & "\", "TrialEmail", txtemailaddress.Text)
         Dim StrMessage As String
         StrMessage = System.Environment.MachineName & "|" & System.Environment.UserName.ToLower & "|" & mdlkeycode.StrAuthCode & "|" & txttrialname.Text & "|" & txttrialfirm.Text & "|" & txtemailaddress.Text
-        Dim str As String = mdlkeycode.FilterCRLF(CStr(Me.SendMessage("SynergyPDF|Trial|" & StrMessage)))
+        Dim str As String = mdlkeycode.FilterCRLF(Me.SendMessage("SynergyPDF|Trial|" & StrMessage))
         Dim strstring(2) As String
         strstring = Split(str, "|")
         If strstring(0) = "Trial" Then
@@ -160,7 +160,7 @@ Public Class frmActivation
         WriteToRegistry(RegistryHive.CurrentUser, "SOFTWARE\" & STRPRODUCTGROUPNAME & "\" & mdlkeycode.STRAPPLICATIONNAME & "\", "TrialEmail", txtemailaddress.Text)
         Dim StrMessage As String
         StrMessage = System.Environment.MachineName & "|" & System.Environment.UserName.ToLower & "|" & mdlkeycode.StrAuthCode & "|" & txttrialname.Text & "|" & txttrialfirm.Text & "|" & txtemailaddress.Text
-        Dim str As String = mdlkeycode.FilterCRLF(CStr(Me.SendMessage("SynergyPDF|Trial|" & StrMessage)))
+        Dim str As String = mdlkeycode.FilterCRLF(Me.SendMessage("SynergyPDF|Trial|" & StrMessage))
         Dim strstring(2) As String
         strstring = Split(str, "|")
         If strstring(0) = "Trial" Then
@@ -173,7 +173,7 @@ Public Class frmActivation
         End If
     End Sub
 
-    Private Function SendMessage(ByVal StrMessage As String) As Object
+    Private Function SendMessage(ByVal StrMessage As String) As String
 
         SendMessage = ""
         Try
