@@ -70,20 +70,17 @@ Public Class frmActivation
         LoadAuthCode()
         txtauthorizationcode.Text = mdlkeycode.StrAuthCode
 
-        Dim strlicense As String = ""
-        strlicense = If(RegValue(RegistryHive.CurrentUser, "SOFTWARE\" & STRPRODUCTGROUPNAME & "\" & mdlkeycode.STRAPPLICATIONNAME & "\", "KeyCode", ""), "")
+        Dim strlicense As String = If(RegValue(RegistryHive.CurrentUser, "SOFTWARE\" & STRPRODUCTGROUPNAME & "\" & mdlkeycode.STRAPPLICATIONNAME & "\", "KeyCode", ""), "")
         If strlicense <> "" Then
             txtactivationcode.Text = strlicense
         End If
 
-        Dim strSerial As String = ""
-        strSerial = If(RegValue(RegistryHive.CurrentUser, "SOFTWARE\" & STRPRODUCTGROUPNAME & "\" & mdlkeycode.STRAPPLICATIONNAME & "\", "Serial", ""), "")
+        Dim strSerial As String = If(RegValue(RegistryHive.CurrentUser, "SOFTWARE\" & STRPRODUCTGROUPNAME & "\" & mdlkeycode.STRAPPLICATIONNAME & "\", "Serial", ""), "")
         If strSerial <> "" Then
             txtserialnumber.Text = strSerial
         End If
 
-        Dim StrRegUser As String = ""
-        StrRegUser = If(RegValue(RegistryHive.CurrentUser, "SOFTWARE\" & STRPRODUCTGROUPNAME & "\" & mdlkeycode.STRAPPLICATIONNAME & "\", "RegisteredUser", ""), "")
+        Dim StrRegUser As String = If(RegValue(RegistryHive.CurrentUser, "SOFTWARE\" & STRPRODUCTGROUPNAME & "\" & mdlkeycode.STRAPPLICATIONNAME & "\", "RegisteredUser", ""), "")
         If StrRegUser <> "" Then
             txtregisteredtoname.Text = StrRegUser
         End If
@@ -108,8 +105,7 @@ Public Class frmActivation
         Dim StrMessage As String
         StrMessage = System.Environment.MachineName & "|" & System.Environment.UserName.ToLower & "|" & mdlkeycode.StrAuthCode & "|" & txttrialname.Text & "|" & txttrialfirm.Text & "|" & txtemailaddress.Text
         Dim str As String = mdlkeycode.FilterCRLF(Me.SendMessage("SynergyPDF|Trial|" & StrMessage))
-        Dim strstring(2) As String
-        strstring = Split(str, "|")
+        Dim strstring() As String = Split(str, "|")
         If strstring(0) = "Trial" Then
             TrialLicenseAccepted = True
         Else
@@ -161,8 +157,7 @@ Public Class frmActivation
         Dim StrMessage As String
         StrMessage = System.Environment.MachineName & "|" & System.Environment.UserName.ToLower & "|" & mdlkeycode.StrAuthCode & "|" & txttrialname.Text & "|" & txttrialfirm.Text & "|" & txtemailaddress.Text
         Dim str As String = mdlkeycode.FilterCRLF(Me.SendMessage("SynergyPDF|Trial|" & StrMessage))
-        Dim strstring(2) As String
-        strstring = Split(str, "|")
+        Dim strstring() As String = Split(str, "|")
         If strstring(0) = "Trial" Then
             MsgBox("Your Trial will continue!" & vbCrLf & "You have run Synergy PDF " & strstring(1) & " times out of " & strstring(2) & "." & vbCrLf & "This will be " & Val(strstring(1)) + 1 & ".")
             LicenseAccepted = True
